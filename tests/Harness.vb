@@ -1,0 +1,60 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Opens the main window on the test's thread under the Windows Forms synchronization context, so
+''' the worker's progress reports arrive here while the test pumps messages.
+''' </summary>
+Module Harness
+    Function OpenForm() As BulkFileEditing
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim tForm As New BulkFileEditing
+        tForm.Show()
+        Application.DoEvents()
+        Return tForm
+    End Function
+
+    Sub PumpUntil(tCondition As Func(Of Boolean), Optional tSeconds As Integer = 30)
+        Dim tEnd As Date = Now.AddSeconds(tSeconds)
+        While Not tCondition() AndAlso Now < tEnd
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+
+    Function Field(tName As String) As FieldInfo
+        Return GetType(BulkFileEditing).GetField(tName, BindingFlags.NonPublic Or BindingFlags.Instance)
+    End Function
+
+    ''' <summary>
+    ''' Makes a new folder holding the given files, named relative to it, each followed by its content.
+    ''' </summary>
+    Function MakeTree(ParamArray tNamesAndContents() As String) As String
+        Dim tRoot As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(tRoot)
+        For i As Integer = 0 To tNamesAndContents.Length - 1 Step 2
+            Dim tPath As String = IO.Path.Combine(tRoot, tNamesAndContents(i))
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(tPath))
+            IO.File.WriteAllText(tPath, tNamesAndContents(i + 1))
+        Next
+        Return tRoot
+    End Function
+
+    ''' <summary>
+    ''' Does what the licence check guards in StartProcess, for a run begun behind it.
+    ''' </summary>
+    Sub RunBehindLicenceCheck(tForm As BulkFileEditing)
+        Field("tCommands").SetValue(tForm, tForm.txt_ChosenCommands.Text)
+        tForm.ProgressBar.Maximum = CType(Field("tFiles").GetValue(tForm), List(Of IO.FileInfo)).Count
+        Field("tAsyncDoWork").SetValue(tForm, True)
+        tForm.AcadWorker.RunWorkerAsync()
+    End Sub
+
+    ReadOnly Property AcadStandIn As String
+        Get
+            Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/acad"))
+        End Get
+    End Property
+End Module

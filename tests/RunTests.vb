@@ -1,0 +1,42 @@
+Public Class RunTests
+    <Fact>
+    Sub RunBehindTheLicenceCheckWritesTheTargetTreeAndTheLog()
+        Dim tSource As String = MakeTree("A/one.dwg", "AC1032 one", "A/B/two.dxf", "0" & vbLf & "SECTION", "bad.dwg", "no drawing")
+        Dim tTarget As String = IO.Path.Combine(MakeTree(), "out")
+        Dim tOutput As New IO.StringWriter
+        Dim tConsole As IO.TextWriter = Console.Out
+        Dim tForm As BulkFileEditing = OpenForm()
+        CBox_AutoRun.My.Settings.as_AutodeskInstallLocation = AcadStandIn
+        CBox_AutoRun.My.Settings.as_AmountOfFilesTillAcadRestart = 2
+        tForm.txt_SourceDirectory.Text = tSource
+        tForm.txt_TargetDirectory.Text = tTarget
+        tForm.txt_FileNameFilter.Text = "*.dwg|*.dxf"
+        tForm.txt_FilterBox.Text = ""
+        tForm.txt_ChosenCommands.Text = "_ZOOM;E;" & vbLf & "  " & vbLf & "_PURGE %FILENAME%"
+        tForm.btn_Start.PerformClick()
+        Console.SetOut(tOutput)
+        Try
+            RunBehindLicenceCheck(tForm)
+            PumpUntil(Function() tForm.ProgressName.Text = "Fertig!")
+        Finally
+            Console.SetOut(tConsole)
+        End Try
+
+        Assert.Equal("Fertig!", tForm.ProgressName.Text)
+        Assert.Equal("3/3", tForm.ProgressCount.Text)
+        Assert.Equal("AC1032 one", IO.File.ReadAllText(IO.Path.Combine(tTarget, "A/one.dwg")))
+        Assert.Equal("0" & vbLf & "SECTION", IO.File.ReadAllText(IO.Path.Combine(tTarget, "A/B/two.dxf")))
+        Assert.False(IO.File.Exists(IO.Path.Combine(tTarget, "bad.dwg")))
+        Dim tLog As String = IO.File.ReadAllText(BulkFileEditing.tLogFullPath)
+        Assert.Matches("Logs[\\/]BFE-log-\d{8}-\d{6}\.log$", BulkFileEditing.tLogFullPath)
+        Assert.Single(Text.RegularExpressions.Regex.Matches(tLog, "Acad Starting"))
+        Assert.Single(Text.RegularExpressions.Regex.Matches(tLog, "Acad Restarting"))
+        Assert.Contains("file could not be opened - " & IO.Path.Combine(tSource, "bad.dwg"), tLog)
+        Dim tCommands As String = tOutput.ToString
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(tCommands, "_ZOOM" & vbCr & "E" & vbCr).Count)
+        Assert.Contains("_PURGE " & IO.Path.Combine(tSource, "A/one.dwg"), tCommands)
+        Assert.Contains("_PURGE " & IO.Path.Combine(tSource, "A/B/two.dxf"), tCommands)
+        Assert.Equal(4, tCommands.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).Length)
+        tForm.Close()
+    End Sub
+End Class
