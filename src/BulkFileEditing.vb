@@ -197,7 +197,7 @@ Public Class BulkFileEditing
     Private Sub TargetDirectoryTB_TextChanged(sender As Object, e As EventArgs) Handles txt_TargetDirectory.TextChanged
         CheckIfSrcExistsAndUpdateUiAccordingly()
     End Sub
-    Private Sub AutodeskLocationBTN_Click(sender As Object, e As EventArgs)
+    Private Sub AutodeskLocationBTN_Click(sender As Object, e As EventArgs) Handles btn_AutodeskLocation.Click
         Dim Result As DialogResult = AutodeskLocator.ShowDialog()
         If Result = DialogResult.OK Then
             txt_AcadLocation.Text = AutodeskLocator.FileName

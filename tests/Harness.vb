@@ -24,6 +24,20 @@ Module Harness
         End While
     End Sub
 
+    ''' <summary>
+    ''' Accepts the next dialog that opens, with what the test set in it beforehand.
+    ''' </summary>
+    Sub AcceptNextDialog()
+        Dim tTimer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler tTimer.Tick, Sub()
+                                    Dim tDialog As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                    If tDialog.AcceptButton Is Nothing Then Return
+                                    tTimer.Dispose()
+                                    CType(tDialog.AcceptButton, Button).PerformClick()
+                                End Sub
+        tTimer.Start()
+    End Sub
+
     Function Field(tName As String) As FieldInfo
         Return GetType(BulkFileEditing).GetField(tName, BindingFlags.NonPublic Or BindingFlags.Instance)
     End Function
