@@ -297,7 +297,6 @@ Partial Class BulkFileEditing
         'btn_TargetDirectory
         '
         Me.btn_TargetDirectory.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btn_TargetDirectory.Enabled = False
         Me.btn_TargetDirectory.Location = New System.Drawing.Point(584, 69)
         Me.btn_TargetDirectory.Name = "btn_TargetDirectory"
         Me.btn_TargetDirectory.Size = New System.Drawing.Size(24, 20)

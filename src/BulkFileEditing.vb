@@ -334,7 +334,7 @@ Public Class BulkFileEditing
             ElseIf txt_ChosenCommands.Lines.Last.Length = 0 Then
                 txt_ChosenCommands.Text &= ScriptContent
             Else
-                txt_ChosenCommands.Text &= vbCr & ScriptContent
+                txt_ChosenCommands.Text &= vbLf & ScriptContent
             End If
 
         End If

@@ -4,6 +4,7 @@ Public Class AcadLocationTests
     <Fact>
     Sub BrowseButtonFillsTheExecutable()
         Dim tForm As BulkFileEditing = OpenForm()
+        tForm.TabControl.SelectedTab = tForm.TabPageSettings
         tForm.AutodeskLocator.FileName = AcadStandIn
         AcceptNextDialog()
         tForm.btn_AutodeskLocation.PerformClick()

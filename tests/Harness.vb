@@ -25,14 +25,18 @@ Module Harness
     End Sub
 
     ''' <summary>
-    ''' Accepts the next dialog that opens, with what the test set in it beforehand.
+    ''' Accepts the next dialog that opens, with what the test set in it beforehand or with the
+    ''' file name typed into it.
     ''' </summary>
-    Sub AcceptNextDialog()
+    Sub AcceptNextDialog(Optional tFileName As String = Nothing)
         Dim tTimer As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler tTimer.Tick, Sub()
                                     Dim tDialog As Form = Application.OpenForms(Application.OpenForms.Count - 1)
                                     If tDialog.AcceptButton Is Nothing Then Return
                                     tTimer.Dispose()
+                                    If tFileName IsNot Nothing Then
+                                        tDialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = tFileName
+                                    End If
                                     CType(tDialog.AcceptButton, Button).PerformClick()
                                 End Sub
         tTimer.Start()
@@ -63,7 +67,7 @@ Module Harness
         Field("tCommands").SetValue(tForm, tForm.txt_ChosenCommands.Text)
         tForm.ProgressBar.Maximum = CType(Field("tFiles").GetValue(tForm), List(Of IO.FileInfo)).Count
         Field("tAsyncDoWork").SetValue(tForm, True)
-        tForm.AcadWorker.RunWorkerAsync()
+        If Not tForm.AcadWorker.IsBusy Then tForm.AcadWorker.RunWorkerAsync()
     End Sub
 
     ReadOnly Property AcadStandIn As String

@@ -39,4 +39,48 @@ Public Class RunTests
         Assert.Equal(4, tCommands.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).Length)
         tForm.Close()
     End Sub
+
+    <Fact>
+    Sub PauseWaitsAfterTheCurrentCommandAndResumeFinishesTheSameFiles()
+        Dim tSource As String = MakeTree("one.dwg", "AC1032", "two.dxf", "SECTION")
+        Dim tForm As BulkFileEditing = OpenForm()
+        CBox_AutoRun.My.Settings.as_AutodeskInstallLocation = AcadStandIn
+        tForm.txt_SourceDirectory.Text = tSource
+        tForm.txt_FileNameFilter.Text = "*.dwg|*.dxf"
+        tForm.txt_FilterBox.Text = ""
+        tForm.DoSave.Checked = False
+        tForm.txt_ChosenCommands.Text = "_ZOOM;E;" & vbLf & "_PURGE"
+        tForm.btn_Start.PerformClick()
+        Dim tOutput As New PausingWriter With {.OnFirstLine = Sub() tForm.Invoke(Sub() tForm.btn_Stop.PerformClick())}
+        Dim tConsole As IO.TextWriter = Console.Out
+        Console.SetOut(tOutput)
+        Try
+            RunBehindLicenceCheck(tForm)
+            PumpUntil(Function() False, 1)
+            Assert.Equal("Fortsetzen", tForm.btn_Start.Text)
+            Assert.Equal(1, tOutput.Lines)
+            RunBehindLicenceCheck(tForm)
+            PumpUntil(Function() tForm.ProgressName.Text = "Fertig!")
+        Finally
+            Console.SetOut(tConsole)
+        End Try
+        Assert.Equal("Fertig!", tForm.ProgressName.Text)
+        Assert.Equal("2/2", tForm.ProgressCount.Text)
+        Assert.Equal(4, tOutput.Lines)
+        tForm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Counts the commands that reach the CAD stand-in and runs an action after the first.
+    ''' </summary>
+    Private Class PausingWriter
+        Inherits IO.StringWriter
+        Public OnFirstLine As Action
+        Public Lines As Integer
+
+        Public Overrides Sub WriteLine(tValue As String)
+            Lines += 1
+            If Lines = 1 Then OnFirstLine()
+        End Sub
+    End Class
 End Class
