@@ -61,6 +61,23 @@ Module Harness
     End Function
 
     ''' <summary>
+    ''' Opens the window on a source folder with the CAD stand-in and a script, saving into the
+    ''' target unless it is Nothing, and presses Start.
+    ''' </summary>
+    Function StartOn(tSource As String, tTarget As String, tCommands As String) As BulkFileEditing
+        Dim tForm As BulkFileEditing = OpenForm()
+        CBox_AutoRun.My.Settings.as_AutodeskInstallLocation = AcadStandIn
+        tForm.txt_SourceDirectory.Text = tSource
+        tForm.DoSave.Checked = tTarget IsNot Nothing
+        tForm.txt_TargetDirectory.Text = tTarget
+        tForm.txt_FileNameFilter.Text = "*.dwg|*.dxf"
+        tForm.txt_FilterBox.Text = ""
+        tForm.txt_ChosenCommands.Text = tCommands
+        tForm.btn_Start.PerformClick()
+        Return tForm
+    End Function
+
+    ''' <summary>
     ''' Does what the licence check guards in StartProcess, for a run begun behind it.
     ''' </summary>
     Sub RunBehindLicenceCheck(tForm As BulkFileEditing)

@@ -5,15 +5,8 @@ Public Class RunTests
         Dim tTarget As String = IO.Path.Combine(MakeTree(), "out")
         Dim tOutput As New IO.StringWriter
         Dim tConsole As IO.TextWriter = Console.Out
-        Dim tForm As BulkFileEditing = OpenForm()
-        CBox_AutoRun.My.Settings.as_AutodeskInstallLocation = AcadStandIn
+        Dim tForm As BulkFileEditing = StartOn(tSource, tTarget, "_ZOOM;E;" & vbLf & "  " & vbLf & "_PURGE %FILENAME%")
         CBox_AutoRun.My.Settings.as_AmountOfFilesTillAcadRestart = 2
-        tForm.txt_SourceDirectory.Text = tSource
-        tForm.txt_TargetDirectory.Text = tTarget
-        tForm.txt_FileNameFilter.Text = "*.dwg|*.dxf"
-        tForm.txt_FilterBox.Text = ""
-        tForm.txt_ChosenCommands.Text = "_ZOOM;E;" & vbLf & "  " & vbLf & "_PURGE %FILENAME%"
-        tForm.btn_Start.PerformClick()
         Console.SetOut(tOutput)
         Try
             RunBehindLicenceCheck(tForm)
@@ -43,14 +36,7 @@ Public Class RunTests
     <Fact>
     Sub PauseWaitsAfterTheCurrentCommandAndResumeFinishesTheSameFiles()
         Dim tSource As String = MakeTree("one.dwg", "AC1032", "two.dxf", "SECTION")
-        Dim tForm As BulkFileEditing = OpenForm()
-        CBox_AutoRun.My.Settings.as_AutodeskInstallLocation = AcadStandIn
-        tForm.txt_SourceDirectory.Text = tSource
-        tForm.txt_FileNameFilter.Text = "*.dwg|*.dxf"
-        tForm.txt_FilterBox.Text = ""
-        tForm.DoSave.Checked = False
-        tForm.txt_ChosenCommands.Text = "_ZOOM;E;" & vbLf & "_PURGE"
-        tForm.btn_Start.PerformClick()
+        Dim tForm As BulkFileEditing = StartOn(tSource, Nothing, "_ZOOM;E;" & vbLf & "_PURGE")
         Dim tOutput As New PausingWriter With {.OnFirstLine = Sub() tForm.Invoke(Sub() tForm.btn_Stop.PerformClick())}
         Dim tConsole As IO.TextWriter = Console.Out
         Console.SetOut(tOutput)
