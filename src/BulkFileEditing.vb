@@ -143,6 +143,10 @@ Public Class BulkFileEditing
             tCurrFileName = tDoneCodewort
             AcadWorker.ReportProgress(0, ProgressReport.NewFile)
             System.IO.File.AppendAllText(tLogFullPath, tLogData.ToString)
+        Else
+            ' With no files to handle the run ends at once, and the UI is told so.
+            tCurrFileName = tDoneCodewort
+            AcadWorker.ReportProgress(0, ProgressReport.NewFile)
         End If
 
         tCurrentPID = Nothing
@@ -233,6 +237,19 @@ Public Class BulkFileEditing
         If tCurrFileName = tDoneCodewort Then
             tName = "Fertig!"
             StartEnable()
+            ' Frees the inputs that StartProcess locked, the target ones only while saving is on.
+            btn_SourceDirectory.Enabled = True
+            btn_TargetDirectory.Enabled = DoSave.Checked
+            btn_LoadScript.Enabled = True
+            btn_AutodeskLocation.Enabled = True
+            txt_SourceDirectory.Enabled = True
+            txt_TargetDirectory.Enabled = DoSave.Checked
+            txt_FileNameFilter.Enabled = True
+            txt_FilterBox.Enabled = True
+            txt_AcadLocation.Enabled = True
+            txt_AcadParameters.Enabled = True
+            drp_FileDeepnessSelector.Enabled = True
+            nmbr_AcadLoops.Enabled = True
         Else
             ' Cutting one character less than the source path length keeps its trailing backslash.
             ' Source "C:\Src\" (7 chars) and file "C:\Src\A\x.dwg" show "...\A\x.dwg".

@@ -30,6 +30,15 @@ Public Class RunTests
         Assert.Contains("_PURGE " & IO.Path.Combine(tSource, "A/one.dwg"), tCommands)
         Assert.Contains("_PURGE " & IO.Path.Combine(tSource, "A/B/two.dxf"), tCommands)
         Assert.Equal(4, tCommands.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).Length)
+
+        ' After the run a new source and filter can be chosen, and a run over no files also ends.
+        Assert.True(tForm.btn_SourceDirectory.Enabled AndAlso tForm.txt_FilterBox.Enabled AndAlso tForm.btn_TargetDirectory.Enabled)
+        tForm.txt_FilterBox.Text = "*none*"
+        tForm.btn_Start.PerformClick()
+        RunBehindLicenceCheck(tForm)
+        PumpUntil(Function() tForm.btn_Start.Enabled)
+        Assert.True(tForm.btn_Start.Enabled)
+        Assert.Equal("0/0", tForm.ProgressCount.Text)
         tForm.Close()
     End Sub
 
