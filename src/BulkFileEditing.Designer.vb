@@ -414,6 +414,7 @@ Partial Class BulkFileEditing
         '
         Me.nmbr_AcadLoops.DataBindings.Add(New System.Windows.Forms.Binding("Value", Global.CBox_AutoRun.My.MySettings.Default, "as_AmountOfFilesTillAcadRestart", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.nmbr_AcadLoops.Location = New System.Drawing.Point(3, 97)
+        Me.nmbr_AcadLoops.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nmbr_AcadLoops.Name = "nmbr_AcadLoops"
         Me.nmbr_AcadLoops.Size = New System.Drawing.Size(64, 20)
         Me.nmbr_AcadLoops.TabIndex = 65

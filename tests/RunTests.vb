@@ -39,6 +39,11 @@ Public Class RunTests
         PumpUntil(Function() tForm.btn_Start.Enabled)
         Assert.True(tForm.btn_Start.Enabled)
         Assert.Equal("0/0", tForm.ProgressCount.Text)
+
+        ' The run restarts the CAD program every N files, so N cannot go below one.
+        tForm.nmbr_AcadLoops.Value = 1
+        tForm.nmbr_AcadLoops.DownButton()
+        Assert.Equal(1D, tForm.nmbr_AcadLoops.Value)
         tForm.Close()
     End Sub
 
