@@ -138,16 +138,12 @@ Public Class BulkFileEditing
 
             Dim tEndTime As TimeSpan = Now.Subtract(tStartTime)
             LogAThing("Total Time: " + tEndTime.ToString, True)
-            ' The value "D" tells UpdateProgressName the run is done; a full file path never
-            ' equals it.
-            tCurrFileName = tDoneCodewort
-            AcadWorker.ReportProgress(0, ProgressReport.NewFile)
             System.IO.File.AppendAllText(tLogFullPath, tLogData.ToString)
-        Else
-            ' With no files to handle the run ends at once, and the UI is told so.
-            tCurrFileName = tDoneCodewort
-            AcadWorker.ReportProgress(0, ProgressReport.NewFile)
         End If
+        ' The value "D" tells UpdateProgressName the run is done, also when there were no files; a
+        ' full file path never equals it.
+        tCurrFileName = tDoneCodewort
+        AcadWorker.ReportProgress(0, ProgressReport.NewFile)
 
         tCurrentPID = Nothing
         tFiles = Nothing
