@@ -166,7 +166,7 @@ Public Class BulkFileEditing
     Private Sub btn_Stop_Click(sender As Object, e As EventArgs) Handles btn_Stop.Click
         StopInterop()
     End Sub
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub SoftwareChooser_SelectedIndexChanged(sender As Object, e As EventArgs)
         tSoftwareChoice = SoftwareChooser.SelectedItem
     End Sub
     ''' <summary>
@@ -278,7 +278,7 @@ Public Class BulkFileEditing
         SaveScript()
     End Sub
     Private Sub SaveAsBtn_Click(sender As Object, e As EventArgs) Handles SaveAsBtn.Click
-        SaveAssScript()
+        SaveAsScript()
     End Sub
 
 
@@ -313,7 +313,7 @@ Public Class BulkFileEditing
         End If
     End Sub
 
-    Private Sub SaveAssScript()
+    Private Sub SaveAsScript()
         Dim ScriptContent As String = Nothing
         Dim tCommands As String = ""
         If Me.tAsyncHasBeenStarted Then
@@ -382,17 +382,17 @@ Public Class BulkFileEditing
 
         Dim tLogMsg As String = "Loaded File: " & tCurrFileName
         LogAThing(tLogMsg)
-        Dim ComandLines() As String
+        Dim CommandLines() As String
         If tCommands <> Nothing Then
             ' Each script line is one command; blank or whitespace-only lines are skipped below.
-            ComandLines = tCommands.Split(vbLf)
+            CommandLines = tCommands.Split(vbLf)
         Else
             Return
         End If
-        For Each Cmd In ComandLines
+        For Each Cmd In CommandLines
             If Not Cmd.Trim = String.Empty Then
                 Dim tCmdPrcsCmd As String = ""
-                Dim tCmdIndex As Integer = Array.IndexOf(ComandLines, Cmd)
+                Dim tCmdIndex As Integer = Array.IndexOf(CommandLines, Cmd)
 
                 tLogMsg = "before Report Cmd " & Cmd
                 LogAThing(tLogMsg)
@@ -506,12 +506,12 @@ Public Class BulkFileEditing
     Private Sub txt_FilterBox_MouseHover(sender As Object, e As EventArgs) Handles txt_FilterBox.MouseHover
         Me.ToolTipHelper.SetToolTip(txt_FilterBox, "Multiple Filter mit ""|"" trennen; z.B: *Berger*|*Mustermann*")
     End Sub
-    Private Sub txt_ChosenCOmmands_MouseHover(sender As Object, e As EventArgs) Handles txt_ChosenCommands.MouseHover
+    Private Sub txt_ChosenCommands_MouseHover(sender As Object, e As EventArgs) Handles txt_ChosenCommands.MouseHover
         Me.ToolTipHelper.SetToolTip(txt_ChosenCommands, "statt Leerzeichen und Enter-Tasten bitte das Symbol "";"" schreiben")
     End Sub
     Private Sub Btn_help_Click(sender As Object, e As EventArgs) Handles btn_help.Click
     End Sub
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles txt_AcadParameters.TextChanged
+    Private Sub AcadParametersTB_TextChanged(sender As Object, e As EventArgs) Handles txt_AcadParameters.TextChanged
     End Sub
 
     ''' <summary>
