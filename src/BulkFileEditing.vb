@@ -62,15 +62,15 @@ Public Class BulkFileEditing
 
             ' No leading line break here, so the log does not start with an empty line.
             LogAThing("Logging Started", False)
-            Dim Timer As Integer = 0
+            Dim tFileIndex As Integer = 0
             For Each fi In tFiles
                 tCurrFileName = fi.FullName
 
                 ' The first file starts the CAD application and every N-th file restarts it, N
                 ' being as_AmountOfFilesTillAcadRestart. With N = 5 it starts before file 0 and
                 ' restarts before files 5, 10 and 15.
-                If Timer = 0 OrElse Timer Mod My.Settings.as_AmountOfFilesTillAcadRestart = 0 Then
-                    If Timer = 0 Then
+                If tFileIndex = 0 OrElse tFileIndex Mod My.Settings.as_AmountOfFilesTillAcadRestart = 0 Then
+                    If tFileIndex = 0 Then
                         'Log Acad Starting
                         LogAThing("Acad Starting")
                     Else
@@ -107,23 +107,23 @@ Public Class BulkFileEditing
                     Next
                     If DoSave.Checked Then
                         Dim SrcRelativeFileDirectory As String = fi.DirectoryName
-                        Dim SrcRelativeFileDirectoryPath As String = fi.FullName
-                        Dim tTgtRelativeFileDirectoryPath As String = txt_SourceDirectory.Text
+                        Dim SrcRelativeFilePath As String = fi.FullName
+                        Dim tSrcDirectory As String = txt_SourceDirectory.Text
 
-                        If Not tTgtRelativeFileDirectoryPath = Nothing Then
+                        If Not tSrcDirectory = Nothing Then
                             ' Turns the full source path into a path relative to the source folder
                             ' and appends it to the target, which keeps the folder tree. Example:
                             ' source "C:\Src\", file "C:\Src\A\x.dwg" and target "D:\Tgt\" give
                             ' "D:\Tgt\A\x.dwg". Both folders need the trailing backslash that
                             ' StartProcess adds first.
-                            SrcRelativeFileDirectoryPath = SrcRelativeFileDirectoryPath.Remove(0, tTgtRelativeFileDirectoryPath.Length)
+                            SrcRelativeFilePath = SrcRelativeFilePath.Remove(0, tSrcDirectory.Length)
                         End If
 
 
-                        Dim tTgtRelOriFilePath As String = txt_TargetDirectory.Text & SrcRelativeFileDirectoryPath
+                        Dim tTgtFilePath As String = txt_TargetDirectory.Text & SrcRelativeFilePath
 
-                        CreateFolderIfNotExists(System.IO.Path.GetDirectoryName(tTgtRelOriFilePath))
-                        AppMngr.SaveFileAs(tTgtRelOriFilePath)
+                        CreateFolderIfNotExists(System.IO.Path.GetDirectoryName(tTgtFilePath))
+                        AppMngr.SaveFileAs(tTgtFilePath)
                         LogAThing("File Saved", True)
                     End If
                     AppMngr.CloseFile()
@@ -133,11 +133,11 @@ Public Class BulkFileEditing
                 End If
 
                 tCurrProgress += 1
-                Timer += 1
+                tFileIndex += 1
             Next
 
-            Dim tEndTime As TimeSpan = Now.Subtract(tStartTime)
-            LogAThing("Total Time: " + tEndTime.ToString, True)
+            Dim tTotalTime As TimeSpan = Now.Subtract(tStartTime)
+            LogAThing("Total Time: " + tTotalTime.ToString, True)
             System.IO.File.AppendAllText(tLogFullPath, tLogData.ToString)
         End If
         ' The value "D" tells UpdateProgressName the run is done, also when there were no files; a
@@ -457,23 +457,23 @@ Public Class BulkFileEditing
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             Dim AppLocation As String
             Dim AppLocParameters As String
-            Dim freeshortcut As String() = CType(e.Data.GetData(DataFormats.FileDrop), String())
+            Dim tDroppedFiles As String() = CType(e.Data.GetData(DataFormats.FileDrop), String())
 
             AppLocation = String.Empty
             AppLocParameters = String.Empty
-            Dim tTest As Object
-            tTest = e.Data.GetData("FileName")(0)
+            Dim tDroppedFile As Object
+            tDroppedFile = e.Data.GetData("FileName")(0)
 
-            Select Case IO.Path.GetExtension(tTest).ToLower
+            Select Case IO.Path.GetExtension(tDroppedFile).ToLower
                 Case ".lnk"
                     ' WScript.Shell resolves a shortcut, so dropping a .lnk fills both the
                     ' executable path and its arguments.
                     Dim shortcut = CreateObject("WScript.Shell")
-                    AppLocation = shortcut.CreateShortcut(freeshortcut.FirstOrDefault).TargetPath
-                    AppLocParameters = shortcut.CreateShortcut(freeshortcut.FirstOrDefault).Arguments
+                    AppLocation = shortcut.CreateShortcut(tDroppedFiles.FirstOrDefault).TargetPath
+                    AppLocParameters = shortcut.CreateShortcut(tDroppedFiles.FirstOrDefault).Arguments
 
                 Case ".exe"
-                    AppLocation = IO.Path.GetFullPath(tTest)
+                    AppLocation = IO.Path.GetFullPath(tDroppedFile)
             End Select
             txt_AcadLocation.Text = AppLocation
             txt_AcadParameters.Text = AppLocParameters
