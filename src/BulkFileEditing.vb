@@ -37,7 +37,7 @@ Public Class BulkFileEditing
 
 
         SoftwareChooser.Items.Clear()
-        SoftwareChooser.Items().AddRange(SOFTWARECHOICES)
+        SoftwareChooser.Items.AddRange(SOFTWARECHOICES)
         SoftwareChooser.SelectedIndex = SOFTWAREDEFAULT
         ' Index 1 selects all subfolders by default.
         drp_FileDeepnessSelector.SelectedIndex = 1
@@ -106,7 +106,6 @@ Public Class BulkFileEditing
                         End If
                     Next
                     If DoSave.Checked Then
-                        Dim SrcRelativeFileDirectory As String = fi.DirectoryName
                         Dim SrcRelativeFilePath As String = fi.FullName
                         Dim tSrcDirectory As String = txt_SourceDirectory.Text
 
@@ -288,7 +287,6 @@ Public Class BulkFileEditing
 
 
     Private Sub SaveScript()
-        Dim ScriptContent As String = Nothing
         Dim tCommands As String = ""
         If Me.tAsyncHasBeenStarted Then
             tCommands = Me.tCommands
@@ -314,7 +312,6 @@ Public Class BulkFileEditing
     End Sub
 
     Private Sub SaveAsScript()
-        Dim ScriptContent As String = Nothing
         Dim tCommands As String = ""
         If Me.tAsyncHasBeenStarted Then
             tCommands = Me.tCommands
@@ -391,9 +388,6 @@ Public Class BulkFileEditing
         End If
         For Each Cmd In CommandLines
             If Not Cmd.Trim = String.Empty Then
-                Dim tCmdPrcsCmd As String = ""
-                Dim tCmdIndex As Integer = Array.IndexOf(CommandLines, Cmd)
-
                 tLogMsg = "before Report Cmd " & Cmd
                 LogAThing(tLogMsg)
 
