@@ -512,7 +512,7 @@ Public Class BulkFileEditing
     ''' Locks the inputs, builds or reuses the file list, applies the name filters, then starts or
     ''' resumes the worker.
     ''' </summary>
-    Private Async Sub StartProcess()
+    Private Sub StartProcess()
         Me.AddBackSlashToPathsIfNeeded()
         If DoSave.Checked Then
             CreateFolderIfNotExists(txt_TargetDirectory.Text)
